@@ -289,7 +289,7 @@ Public Class ValreliaLoginFrm
                 If mysqlConn.State = ConnectionState.Open Then
                     Await DoLogin()
                 Else
-                    mysqlConn = New MySqlConnection(System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(System.Text.Encoding.UTF8.GetString(Convert.FromBase64String("")))))
+                    mysqlConn = New MySqlConnection(System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(My.Settings.ConnectionString)))))
                     Await mysqlConn.OpenAsync
                     Await DoLogin()
                 End If
@@ -322,7 +322,7 @@ Public Class ValreliaLoginFrm
                     If mysqlConn.State = ConnectionState.Open Then
                         Await DoRegister(_apiKey, _username, _email, _password)
                     Else
-                        mysqlConn = New MySqlConnection(System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(System.Text.Encoding.UTF8.GetString(Convert.FromBase64String("")))))
+                        mysqlConn = New MySqlConnection(System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(My.Settings.ConnectionString)))))
                         Await mysqlConn.OpenAsync
                         Await DoRegister(_apiKey, _username, _email, _password)
                     End If

@@ -43,6 +43,24 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("YzJWeWRtVnlQV3h2WTJGc2FHOXpkRHRrWVhSaFltRnpaVDF2WW5SbGRtbGhPM1Z6WlhJZ2FXUTliMkowWlhacFlUdHdZWE56ZDI5eVpEMXZZblJsZG1saA==")>  _
+        Public ReadOnly Property ConnectionString() As String
+            Get
+                Return CType(Me("ConnectionString"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:8089")>  _
+        Public ReadOnly Property NasaApiUrl() As String
+            Get
+                Return CType(Me("NasaApiUrl"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

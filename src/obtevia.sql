@@ -1,0 +1,11 @@
+CREATE DATABASE IF NOT EXISTS obtevia;
+CREATE USER IF NOT EXISTS 'obtevia'@'localhost' IDENTIFIED BY 'obtevia';
+GRANT ALL PRIVILEGES ON obtevia.* TO 'obtevia'@'localhost';
+USE obtevia;
+CREATE TABLE IF NOT EXISTS usuarios (
+    id INT UNSIGNED NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    nome VARCHAR(64) NOT NULL,
+    email VARCHAR(255) NOT NULL,
+    senha CHAR(64) NOT NULL,
+    apiKey VARCHAR(64) NOT NULL
+);
