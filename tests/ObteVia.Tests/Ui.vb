@@ -1,22 +1,44 @@
+' The windows share one Windows Forms runtime, and one test changes a setting: tests run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
-''' Runs a test on a thread of its own that has the Windows Forms synchronization context, as the
-''' program's UI thread has, and drives controls as the mouse does.
+''' Runs the tests on one thread that has the Windows Forms synchronization context, as the
+''' program's UI thread has (an await resumes on the thread that made the first such context), and
+''' drives controls as the mouse does.
 ''' </summary>
 Friend Module Ui
-    Public Sub Run(ByVal test As Action)
-        Dim failure As Runtime.ExceptionServices.ExceptionDispatchInfo = Nothing
+    Private ReadOnly work As New Collections.Concurrent.BlockingCollection(Of Action)
+    Private ReadOnly uiThread As Thread = StartUiThread()
+
+    Private Function StartUiThread() As Thread
         Dim thread As New Thread(
             Sub()
                 SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
-                Try
-                    test()
-                Catch ex As Exception
-                    failure = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
-                End Try
+                For Each item In work.GetConsumingEnumerable()
+                    item()
+                Next
             End Sub)
+        thread.IsBackground = True
         thread.SetApartmentState(ApartmentState.STA)
         thread.Start()
-        thread.Join()
+        Return thread
+    End Function
+
+    Public Sub Run(ByVal test As Action)
+        Dim failure As Runtime.ExceptionServices.ExceptionDispatchInfo = Nothing
+        Using done As New ManualResetEventSlim()
+            work.Add(
+                Sub()
+                    Try
+                        test()
+                    Catch ex As Exception
+                        failure = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
+                    Finally
+                        done.Set()
+                    End Try
+                End Sub)
+            done.Wait()
+        End Using
         If failure IsNot Nothing Then failure.Throw()
     End Sub
 
