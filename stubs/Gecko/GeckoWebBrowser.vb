@@ -20,7 +20,7 @@ Public Class GeckoWebBrowser
 
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
         MyBase.OnPaint(e)
-        TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, Color.LightGray)
+        TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, ForeColor)
     End Sub
 End Class
 
