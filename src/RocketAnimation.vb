@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class RocketAnimation
     Private tCount As UInt32 = 0
-    Public Property Velocity As UInt16 = 1
+    Public Property Velocity As Double = 1
     Public Property TickCount As UInt32
         Get
             Return tCount
@@ -73,8 +73,7 @@ Public Class RocketAnimation
             TickCount += 1
             Rocket.Location = New Point(Rocket.Location.X, Rocket.Location.Y - Velocity)
             If TickCount Mod 16 = 0 Then
-                ' Velocity is a UInt16, so the sum is rounded to a whole number with halves going
-                ' to even. For example, 1 + 0.5 gives 2.
+                ' Velocity keeps the fraction, so 1 + 0.5 gives 1.5 and the rocket goes on speeding up.
                 Velocity += Acceleration
             End If
         End If

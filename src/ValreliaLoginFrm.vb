@@ -219,8 +219,9 @@ Public Class ValreliaLoginFrm
         'acquire both username and email to check for duplicates
         RocketAnim.Message = "Verificando disponibilidade de nome de usuário e email..."
         Dim userExists As Boolean = False
-        Using accountCheck As New MySqlCommand("SELECT * FROM usuarios WHERE (nome=@nomeOuEmail OR email=@nomeOuEmail) LIMIT 1", mysqlConn)
+        Using accountCheck As New MySqlCommand("SELECT * FROM usuarios WHERE (nome=@nomeOuEmail OR email=@nomeOuEmail OR nome=@email OR email=@email) LIMIT 1", mysqlConn)
             accountCheck.Parameters.AddWithValue("@nomeOuEmail", UsernameOrEmail.Text)
+            accountCheck.Parameters.AddWithValue("@email", _email)
             Using reader As MySqlDataReader = Await accountCheck.ExecuteReaderAsync
                 Using _usernameExist As New DataTable
                     _usernameExist.Load(reader)
@@ -328,6 +329,7 @@ Public Class ValreliaLoginFrm
                     End If
                 Catch ex As Exception
                     AstroMessageBoxEx("A conexão com o banco de dados falhou. " & vbCrLf & "Código: 0x" & Hex(CStr(ex.HResult)))
+                    bRegFlag = False
                     LoadForm(1)
                     RocketAnim.StopAnim()
                 End Try

@@ -97,6 +97,10 @@ Public Class AccountTests
                 Assert.Equal("Crie sua conta", login.ActionLabel.Text)
                 Assert.Equal("Adicionar chave de API", login.RegisterButtonLabel.Text)
 
+                Dim sameEmail = NewName()
+                Register(login, sameEmail, taken & "@exemplo.com", Key)
+                Assert.StartsWith("Nome de usuário ou email já em uso.", Message())
+
                 Dim refused = NewName()
                 Register(login, refused, refused & "@exemplo.com", "NOT_A_NASA_KEY")
                 Assert.StartsWith("Chave de API da Nasa inválida ou esgotada.", Message())
@@ -106,7 +110,7 @@ Public Class AccountTests
                 Register(login, badEmail, "sem-arroba.com", Key)
                 Assert.StartsWith("Endereço de email inválido.", Message())
                 Assert.Equal("Crie sua conta", login.ActionLabel.Text)
-                For Each rejected In {refused, badEmail}
+                For Each rejected In {sameEmail, refused, badEmail}
                     Assert.Equal(0L, CLng(Query(login, "SELECT COUNT(*) FROM usuarios WHERE nome=@nome", rejected)))
                 Next
                 login.Close()
