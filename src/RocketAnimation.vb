@@ -22,28 +22,28 @@ Public Class RocketAnimation
         Set(value As String)
             AnimText.Text = value
             ' The label auto-sizes, so a new text changes its width and it has to be re-centred.
-            AnimText.Location = New Point((Me.Size.Width / 2) - CDbl(AnimText.Size.Width / 2), (Me.Size.Height / 1.2) - CDbl(AnimText.Size.Height))
+            AnimText.Location = New Point((Me.Size.Width / 2) - (AnimText.Size.Width / 2), (Me.Size.Height / 1.2) - AnimText.Size.Height)
         End Set
     End Property
     Private Sub RocketAnimation_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.BackColor = Color.Transparent
         ' With the default 236 x 218 size, the rocket's top lands at 218 / 1.2 - (44 + 20) ≈ 118.
         ' That is 20 px above the message.
-        Rocket.Location = New Point((Me.Size.Width / 2) - CDbl(Rocket.Size.Width / 2), (Me.Size.Height / 1.2) - CDbl(Rocket.Size.Height + 20))
-        Planet.Location = New Point((Me.Size.Width / 2) - CDbl(Planet.Size.Width / 2), 10)
-        AnimText.Location = New Point((Me.Size.Width / 2) - CDbl(AnimText.Size.Width / 2), (Me.Size.Height / 1.2) - CDbl(AnimText.Size.Height))
+        Rocket.Location = New Point((Me.Size.Width / 2) - (Rocket.Size.Width / 2), (Me.Size.Height / 1.2) - (Rocket.Size.Height + 20))
+        Planet.Location = New Point((Me.Size.Width / 2) - (Planet.Size.Width / 2), 10)
+        AnimText.Location = New Point((Me.Size.Width / 2) - (AnimText.Size.Width / 2), (Me.Size.Height / 1.2) - AnimText.Size.Height)
     End Sub
 
     Private Sub RocketAnimation_Resize(sender As Object, e As EventArgs) Handles Me.Resize
-        Rocket.Location = New Point((Me.Size.Width / 2) - CDbl(Rocket.Size.Width / 2), (Me.Size.Height / 1.2) - CDbl(Rocket.Size.Height + 20))
-        Planet.Location = New Point((Me.Size.Width / 2) - CDbl(Planet.Size.Width / 2), 10)
-        AnimText.Location = New Point((Me.Size.Width / 2) - CDbl(AnimText.Size.Width / 2), (Me.Size.Height / 1.2) - CDbl(AnimText.Size.Height))
+        Rocket.Location = New Point((Me.Size.Width / 2) - (Rocket.Size.Width / 2), (Me.Size.Height / 1.2) - (Rocket.Size.Height + 20))
+        Planet.Location = New Point((Me.Size.Width / 2) - (Planet.Size.Width / 2), 10)
+        AnimText.Location = New Point((Me.Size.Width / 2) - (AnimText.Size.Width / 2), (Me.Size.Height / 1.2) - AnimText.Size.Height)
     End Sub
 
     Private Sub RocketAnimation_ControlAdded(sender As Object, e As ControlEventArgs) Handles Me.ControlAdded
-        Rocket.Location = New Point((Me.Size.Width / 2) - CDbl(Rocket.Size.Width / 2), (Me.Size.Height / 1.2) - CDbl(Rocket.Size.Height + 20))
-        Planet.Location = New Point((Me.Size.Width / 2) - CDbl(Planet.Size.Width / 2), 10)
-        AnimText.Location = New Point((Me.Size.Width / 2) - CDbl(AnimText.Size.Width / 2), (Me.Size.Height / 1.2) - CDbl(AnimText.Size.Height))
+        Rocket.Location = New Point((Me.Size.Width / 2) - (Rocket.Size.Width / 2), (Me.Size.Height / 1.2) - (Rocket.Size.Height + 20))
+        Planet.Location = New Point((Me.Size.Width / 2) - (Planet.Size.Width / 2), 10)
+        AnimText.Location = New Point((Me.Size.Width / 2) - (AnimText.Size.Width / 2), (Me.Size.Height / 1.2) - AnimText.Size.Height)
     End Sub
 
     Public Sub StartAnim()
@@ -57,7 +57,7 @@ Public Class RocketAnimation
         AnimTimer.Stop()
         Velocity = 1
         TickCount = 0
-        Rocket.Location = New Point((Me.Size.Width / 2) - CDbl(Rocket.Size.Width / 2), (Me.Size.Height / 1.2) - CDbl(Rocket.Size.Height + 20))
+        Rocket.Location = New Point((Me.Size.Width / 2) - (Rocket.Size.Width / 2), (Me.Size.Height / 1.2) - (Rocket.Size.Height + 20))
         GC.Collect()
     End Sub
 
@@ -67,7 +67,7 @@ Public Class RocketAnimation
         If Rocket.Location.Y <= (Planet.Location.Y + Planet.Size.Height + 5) Then
             Velocity = 1
             TickCount = 0
-            Rocket.Location = New Point((Me.Size.Width / 2) - CDbl(Rocket.Size.Width / 2), (Me.Size.Height / 1.2) - CDbl(Rocket.Size.Height + 20))
+            Rocket.Location = New Point((Me.Size.Width / 2) - (Rocket.Size.Width / 2), (Me.Size.Height / 1.2) - (Rocket.Size.Height + 20))
             GC.Collect()
         Else
             TickCount += 1
