@@ -295,7 +295,7 @@ Public Class ValreliaLoginFrm
                     Await DoLogin()
                 End If
             Catch ex As Exception
-                AstroMessageBoxEx("A conexão com o banco de dados falhou. " & vbCrLf & "Código: 0x" & Hex(CStr(ex.HResult)))
+                AstroMessageBoxEx("A conexão com o banco de dados falhou. " & vbCrLf & "Código: 0x" & Hex(ex.HResult))
                 LoadForm(1)
                 RocketAnim.StopAnim()
             End Try
@@ -328,7 +328,7 @@ Public Class ValreliaLoginFrm
                         Await DoRegister(_apiKey, _username, _email, _password)
                     End If
                 Catch ex As Exception
-                    AstroMessageBoxEx("A conexão com o banco de dados falhou. " & vbCrLf & "Código: 0x" & Hex(CStr(ex.HResult)))
+                    AstroMessageBoxEx("A conexão com o banco de dados falhou. " & vbCrLf & "Código: 0x" & Hex(ex.HResult))
                     bRegFlag = False
                     LoadForm(1)
                     RocketAnim.StopAnim()
