@@ -69,14 +69,14 @@ Public Class ValreliaMainFrm
     Private Sub SetImageOpacity(ByRef image_ As Image, ByVal opacity As Double)
         Try
             Dim bmp As New Bitmap(image_.Width, image_.Height)
-            Using graphics__1 As Graphics = Graphics.FromImage(bmp)
+            Using gfx As Graphics = Graphics.FromImage(bmp)
                 Dim colormatrix As New System.Drawing.Imaging.ColorMatrix()
                 ' Matrix33 scales each pixel's alpha. With 0.8, a fully opaque pixel (alpha 255)
                 ' becomes 204, and one at 100 becomes 80.
                 colormatrix.Matrix33 = CSng(opacity)
                 Dim imgAttribute As New System.Drawing.Imaging.ImageAttributes()
                 imgAttribute.SetColorMatrix(colormatrix, System.Drawing.Imaging.ColorMatrixFlag.[Default], System.Drawing.Imaging.ColorAdjustType.Bitmap)
-                graphics__1.DrawImage(image_, New Rectangle(0, 0, bmp.Width, bmp.Height), 0, 0, image_.Width, image_.Height, System.Drawing.GraphicsUnit.Pixel, imgAttribute)
+                gfx.DrawImage(image_, New Rectangle(0, 0, bmp.Width, bmp.Height), 0, 0, image_.Width, image_.Height, System.Drawing.GraphicsUnit.Pixel, imgAttribute)
             End Using
             ' image_ is ByRef, so this replaces the caller's image. When a property such as
             ' LogoContainer.BackgroundImage is passed, VB writes the new bitmap back into it. If
@@ -161,7 +161,7 @@ Public Class ValreliaMainFrm
     ' Events : hover, press, click
 
     ' Page State
-    Private idPage As UShort = 0
+    Private idPage As UShort = ID_PAGE.ID_START
 
     ' APod Button 
     Private Sub ApodButton_MouseEnter(sender As Object, e As EventArgs) Handles ApodButton.MouseEnter
