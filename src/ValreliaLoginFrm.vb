@@ -138,14 +138,14 @@ Public Class ValreliaLoginFrm
             usercheck.Parameters.AddWithValue("@nomeOuEmail", UsernameOrEmail.Text)
             usercheck.Parameters.AddWithValue("@senha", SHA256(Password.Text))
             Using reader As MySqlDataReader = Await usercheck.ExecuteReaderAsync
-                Using r As New DataTable
-                    r.Load(reader)
-                    If r.Rows.Count > 0 Then
+                Using matchingUser As New DataTable
+                    matchingUser.Load(reader)
+                    If matchingUser.Rows.Count > 0 Then
                         RocketAnim.Message = "Verificando chave de API..."
-                        Using nasachecker As New NasaApiChecker(r.Rows(0).Item("apiKey"), SecurityProtocolType.Tls12)
+                        Using nasachecker As New NasaApiChecker(matchingUser.Rows(0).Item("apiKey"), SecurityProtocolType.Tls12)
                             If Await nasachecker.IsValidApiKey Then
-                                nasaApiKey = r.Rows(0).Item("apiKey")
-                                userId = r.Rows(0).Item("id")
+                                nasaApiKey = matchingUser.Rows(0).Item("apiKey")
+                                userId = matchingUser.Rows(0).Item("id")
                                 Hide()
                                 ValreliaMainEntryAfterLogin()
                             Else
@@ -223,9 +223,9 @@ Public Class ValreliaLoginFrm
             accountCheck.Parameters.AddWithValue("@nomeOuEmail", UsernameOrEmail.Text)
             accountCheck.Parameters.AddWithValue("@email", _email)
             Using reader As MySqlDataReader = Await accountCheck.ExecuteReaderAsync
-                Using _usernameExist As New DataTable
-                    _usernameExist.Load(reader)
-                    If _usernameExist.Rows.Count > 0 Then
+                Using _existingAccount As New DataTable
+                    _existingAccount.Load(reader)
+                    If _existingAccount.Rows.Count > 0 Then
                         AstroMessageBoxEx("Nome de usuário ou email já em uso." & vbCrLf & "Por favor, escolha outro email/nome de usuário e tente novamente.")
                         bRegFlag = False
                         LoadForm(2)
